@@ -321,6 +321,7 @@ Public Class Conversion
                     mBox.Text = eConvert(eBox.Text, eMulti, mMulti, cFactor)
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString(), "Program Error")
+                    Exit Sub
                 End Try
 
                 'fix the grammer - Take into account inch/feet/yard
@@ -353,6 +354,7 @@ Public Class Conversion
                     eBox.Text = mConvert(mBox.Text, mMulti, eMulti, cFactor)
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString(), "Program Error")
+                    Exit Sub
                 End Try
 
                 'fix the grammer - Take into account inch/feet/yard
