@@ -239,7 +239,7 @@ Public Class Conversion
                 eMulti = 63360
 
             ElseIf EnglishBox.Text = "Ounces" Then
-                eMulti = "1"
+                eMulti = 1
 
             ElseIf EnglishBox.Text = "Pounds" Then
                 eMulti = 16
